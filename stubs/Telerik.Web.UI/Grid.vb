@@ -240,10 +240,11 @@ Namespace Telerik.Web.UI
             Return first
         End Function
 
-        ' Controls bound to the shared data source may bind again before they render: give them this row's keys.
-        Protected Overrides Sub OnPreRender(e As EventArgs)
+        ' Once pre-rendered, controls bound to the shared data source bind again whenever its parameters
+        ' change: give them this row's keys just before it renders.
+        Protected Overrides Sub Render(writer As HtmlTextWriter)
             SelectNestedData()
-            MyBase.OnPreRender(e)
+            MyBase.Render(writer)
         End Sub
     End Class
 
