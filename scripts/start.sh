@@ -18,7 +18,7 @@ pg_ctlcluster "$version" main start 2>/dev/null || pg_ctlcluster "$version" main
 psql_admin() { runuser -u postgres -- psql -v ON_ERROR_STOP=1 -qtAc "$1"; }
 [ -n "$(psql_admin "SELECT 1 FROM pg_roles WHERE rolname = 'backend'")" ] || psql_admin "CREATE ROLE backend LOGIN PASSWORD 'backend'"
 [ -n "$(psql_admin "SELECT 1 FROM pg_database WHERE datname = 'backend'")" ] || psql_admin "CREATE DATABASE backend OWNER backend"
-PGPASSWORD=backend psql -v ON_ERROR_STOP=1 -q -h 127.0.0.1 -U backend -d backend -f "$root/src/App_Data/schema.sql"
+PGPASSWORD=backend PGOPTIONS=--client-min-messages=warning psql -v ON_ERROR_STOP=1 -q -h 127.0.0.1 -U backend -d backend -f "$root/src/App_Data/schema.sql"
 
 dotnet build "$root/src/App.vbproj" -nologo -v quiet
 
