@@ -31,8 +31,7 @@ Namespace Passwordstate
         ' Item indexes count from the top of the grid's page, so the move is taken from the policy's place
         ' in the whole order; the others shift to make room, and every policy's DisplayOrder is written again.
         Private Shared Sub MovePolicy(ByVal UserAccountPolicyID As Integer, ByVal Places As Integer)
-            Dim Order = QueryTable("SELECT UserAccountPolicyID FROM UserAccountPolicies ORDER BY DisplayOrder, UserAccountPolicyID").
-                Rows.Cast(Of DataRow)().Select(Function(Row) CInt(Row(0))).ToList()
+            Dim Order = QueryUserAccountPolicies_Admin(Nothing).Rows.Cast(Of DataRow)().Select(Function(Row) CInt(Row("UserAccountPolicyID"))).ToList()
             Dim NewPlace = Math.Max(0, Math.Min(Order.Count - 1, Order.IndexOf(UserAccountPolicyID) + Places))
             Order.Remove(UserAccountPolicyID)
             Order.Insert(NewPlace, UserAccountPolicyID)
