@@ -8,21 +8,21 @@ Partial Public Class admin_useraccountpolicies_Default
 
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 
+        Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
+
+        If SecurityAdmin.QueryIfSecurityAdminRole("PS User Account Policies") = False Then
+            ' The second argument ends the response, so nothing after this line runs for a
+            ' user without the role.
+            Response.Redirect("/error/nonsecurityadmin.aspx", True)
+        End If
+
         ' These steps run only on the first request. Postbacks rely on the control state kept from
         ' it.
         If Page.IsPostBack = False Then
 
-            Common.QuerySessionStatus(Page.Request.Url.AbsolutePath)
-
             litHead.Text = System.Environment.NewLine & Common.ReturnCSSStyling()
 
             GridSetting.LoadGridSettings("UserAccountPolicies", Session("ScreenResolution"), RadGrid1)
-
-            If SecurityAdmin.QueryIfSecurityAdminRole("PS User Account Policies") = False Then
-                ' The second argument ends the response, so nothing after this line runs for a
-                ' user without the role.
-                Response.Redirect("/error/nonsecurityadmin.aspx", True)
-            End If
 
             ' OnClientClick is cleared so the client script does not run when the button is
             ' disabled. Drag reordering is also skipped for passive nodes in RowDrop.
@@ -120,7 +120,7 @@ Partial Public Class admin_useraccountpolicies_Default
         Dim Redirect As String
         ' The separator must match the one joined in ItemDataBound. Index 0 is the policy ID and
         ' index 1 is the policy name.
-        ParametersArray = SelectedValues.Split("¿"c)
+        ParametersArray = SelectedValues.Split({"¿"c}, 2)
         Dim SelectedMenu As String = e.Item.Text
 
         ' Actions are chosen by menu text. These strings must stay identical to the texts looked

@@ -13,8 +13,8 @@ Public Class ActionTests
 
     <Fact>
     Public Sub ApplyPolicyToUsersOpensThePermissionsPage()
-        Dim ids = Reset("A", "Tom & Jerry?")
-        Assert.Equal(Folder & "permissions.aspx?UserAccountPolicyID=" & ids(1) & "&policyname=Tom+%26+Jerry%3f",
+        Dim ids = Reset("A", "¿Tom & Jerry?")
+        Assert.Equal(Folder & "permissions.aspx?UserAccountPolicyID=" & ids(1) & "&policyname=%c2%bfTom+%26+Jerry%3f",
                      New Browser().Get().PostBack(Browser.RowControl(1, "RadMenu1"), ApplyItem).Location)
     End Sub
 

@@ -23,6 +23,11 @@ Public Class ListTests
     Public Sub UserWithoutTheRoleIsSentToTheErrorPage()
         Reset("Policy 1")
         Assert.Equal("/error/nonsecurityadmin.aspx", New Browser("nobody").Get().Location)
+        ' A postback after the role was taken away changes nothing.
+        Dim page = New Browser().Get()
+        Query("DELETE FROM SecurityAdminRoles WHERE UserID = 'admin'")
+        Assert.Equal("/error/nonsecurityadmin.aspx", page.PostBack(Browser.RowControl(0, "RadMenu1"), "0:2").Location)
+        Assert.Equal({"Policy 1"}, PolicyOrder())
     End Sub
 
     <Fact>
@@ -32,5 +37,9 @@ Public Class ListTests
         Assert.Equal("/login.aspx?ReturnUrl=%2fadmin%2fuseraccountpolicies%2fDefault.aspx", page.Location)
         Assert.Equal(Browser.PagePath, page.Get(page.Location & "&UserID=admin").Location)
         Assert.Equal({"Policy 1"}, page.Get().PolicyNames())
+        ' The page posted back once the session has ended signs in first and changes nothing.
+        Dim signedOut = New Browser(Nothing) With {.Html = page.Html}
+        Assert.Equal("/login.aspx?ReturnUrl=%2fadmin%2fuseraccountpolicies%2fDefault.aspx", signedOut.PostBack(Browser.RowControl(0, "RadMenu1"), "0:2").Location)
+        Assert.Equal({"Policy 1"}, PolicyOrder())
     End Sub
 End Class

@@ -310,9 +310,9 @@ Namespace Telerik.Web.UI
                 Next
                 If OwnerGrid.ClientSettings.AllowRowsDragDrop Then
                     item.Attributes("draggable") = "true"
-                    item.Attributes("ondragstart") = "event.dataTransfer.setData('text','" & index & "')"
+                    item.Attributes("ondragstart") = "event.dataTransfer.setData('griditem','" & index & "')"
                     item.Attributes("ondragover") = "event.preventDefault()"
-                    item.Attributes("ondrop") = "event.preventDefault();" & postBack.Replace("''", "'Drop:'+event.dataTransfer.getData('text')+':" & index & "'")
+                    item.Attributes("ondrop") = "event.preventDefault();var i=event.dataTransfer.getData('griditem');if(i)" & postBack.Replace("''", "'Drop:'+i+':" & index & "'")
                 End If
                 Dim keyValues As New OrderedDictionary()
                 For Each name In DataKeyNames
