@@ -75,7 +75,7 @@ Partial Public Class admin_useraccountpolicies_Default
         GridActionsComboBox.SelectedValue = "Grid Layout Actions..."
 
         Dim StartUpScript As String = "displayPopupMessage('Grid Settings Successfully Saved.');"
-        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", StartUpScript.ToString(), True)
+        ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", StartUpScript, True)
     End Sub
 
     ''' <summary>
@@ -85,7 +85,7 @@ Partial Public Class admin_useraccountpolicies_Default
     Protected Sub RadGrid_RowDrop(sender As Object, e As Telerik.Web.UI.GridDragDropEventArgs)
 
         ' This if condition is meant to filter the drop target to the current RadGrid
-        If String.IsNullOrEmpty(e.HtmlElement) AndAlso CType(e.DraggedItems(0), GridItem).OwnerGridID = RadGrid1.ClientID AndAlso e.DestDataItem IsNot Nothing AndAlso CType(e.DestDataItem, GridItem).OwnerGridID = RadGrid1.ClientID Then
+        If String.IsNullOrEmpty(e.HtmlElement) AndAlso e.DraggedItems(0).OwnerGridID = RadGrid1.ClientID AndAlso e.DestDataItem IsNot Nothing AndAlso e.DestDataItem.OwnerGridID = RadGrid1.ClientID Then
 
             ' On a passive node the drop is silently ignored, and no popup is shown.
             If Session("PassiveNode") = False Then
@@ -93,29 +93,29 @@ Partial Public Class admin_useraccountpolicies_Default
                 Dim UpdateScript As String
                 Dim OldItemIndex As Integer
 
-                OldItemIndex = CType(e.DraggedItems(0), GridItem).ItemIndex
+                OldItemIndex = e.DraggedItems(0).ItemIndex
 
                 'since dragging doesn't take into account paging, we have to calculate the reordering - as we need to know where we started from, and where we ended up.
                 ' this up/down logic determines which direction we're moving the policy in
-                If CInt(OldItemIndex.ToString) > CInt(CType(e.DestDataItem, GridItem).ItemIndex.ToString) Then
+                If OldItemIndex > e.DestDataItem.ItemIndex Then
                     ' A lower destination index means the policy moves up the list. Equal indexes
                     ' take the down branch.
-                    UserAccountPolicy.ReorderUAPUp(CType(e.DraggedItems(0), GridItem).ItemIndex.ToString, CType(e.DestDataItem, GridItem).ItemIndex.ToString, CType(e.DraggedItems(0), GridEditableItem).GetDataKeyValue("UserAccountPolicyID"))
+                    UserAccountPolicy.ReorderUAPUp(OldItemIndex, e.DestDataItem.ItemIndex, e.DraggedItems(0).GetDataKeyValue("UserAccountPolicyID"))
                 Else
-                    UserAccountPolicy.ReorderUAPDown(CType(e.DraggedItems(0), GridItem).ItemIndex.ToString, CType(e.DestDataItem, GridItem).ItemIndex.ToString, CType(e.DraggedItems(0), GridEditableItem).GetDataKeyValue("UserAccountPolicyID"))
+                    UserAccountPolicy.ReorderUAPDown(OldItemIndex, e.DestDataItem.ItemIndex, e.DraggedItems(0).GetDataKeyValue("UserAccountPolicyID"))
                 End If
 
                 RadGrid1.Rebind()
 
                 UpdateScript = "displayPopupMessage('User Account Policy Successfully Reordered.');"
-                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", UpdateScript.ToString(), True)
+                ScriptManager.RegisterStartupScript(Me, Me.GetType(), "runJavaScript", UpdateScript, True)
             End If
         End If
     End Sub
 
     Protected Sub RadMenu1_ItemClick(sender As Object, e As Telerik.Web.UI.RadMenuEventArgs)
 
-        Dim SelectedValues As String = e.Item.Value.ToString()
+        Dim SelectedValues As String = e.Item.Value
         Dim ParametersArray() As String
         Dim Redirect As String
         ' The separator must match the one joined in ItemDataBound. Index 0 is the policy ID and
@@ -154,8 +154,8 @@ Partial Public Class admin_useraccountpolicies_Default
             Dim PolicyName As String
             ' The grid's data keys must include UserAccountPolicyID and PolicyName, or these
             ' lookups fail.
-            Dim PolicyID As String = DirectCast(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("UserAccountPolicyID").ToString()
-            PolicyName = DirectCast(e.Item, GridDataItem).OwnerTableView.DataKeyValues(e.Item.ItemIndex)("PolicyName").ToString()
+            Dim PolicyID As String = e.Item.OwnerTableView.DataKeyValues(e.Item.ItemIndex)("UserAccountPolicyID").ToString()
+            PolicyName = e.Item.OwnerTableView.DataKeyValues(e.Item.ItemIndex)("PolicyName").ToString()
             ItemValue = PolicyID & "¿" & PolicyName
 
             RadMenu.FindItemByText("Apply Policy to Users").Value = ItemValue
@@ -166,8 +166,8 @@ Partial Public Class admin_useraccountpolicies_Default
             ' available.
             If Session("PassiveNode") = True Then
 
-                CType(RadMenu.FindItemByText("Toggle Status - Enabled or Disabled"), Telerik.Web.UI.ControlItem).Enabled = False
-                CType(RadMenu.FindItemByText("Delete"), Telerik.Web.UI.ControlItem).Enabled = False
+                RadMenu.FindItemByText("Toggle Status - Enabled or Disabled").Enabled = False
+                RadMenu.FindItemByText("Delete").Enabled = False
 
             End If
         End If
