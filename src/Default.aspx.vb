@@ -117,7 +117,6 @@ Partial Public Class admin_useraccountpolicies_Default
 
         Dim SelectedValues As String = e.Item.Value
         Dim ParametersArray() As String
-        Dim Redirect As String
         ' The separator must match the one joined in ItemDataBound. Index 0 is the policy ID and
         ' index 1 is the policy name.
         ParametersArray = SelectedValues.Split({"¿"c}, 2)
@@ -127,8 +126,7 @@ Partial Public Class admin_useraccountpolicies_Default
         ' up in ItemDataBound and to the menu item texts in the markup.
         If SelectedMenu = "Apply Policy to Users" Then
 
-            Redirect = "permissions.aspx?UserAccountPolicyID=" & ParametersArray(0) & "&policyname=" & HttpContext.Current.Server.UrlEncode(ParametersArray(1))
-            Response.Redirect(Redirect)
+            Response.Redirect("permissions.aspx?UserAccountPolicyID=" & ParametersArray(0) & "&policyname=" & HttpContext.Current.Server.UrlEncode(ParametersArray(1)))
 
         ElseIf SelectedMenu = "Toggle Status - Enabled or Disabled" Then
 
