@@ -3,7 +3,7 @@ Imports Xunit
 
 Public Class ActionTests
     Private Const Folder = "/admin/useraccountpolicies/"
-    Private Const ApplyItem = "0:0", ToggleItem = "0:1", DeleteItem = "0:2"
+    Friend Const ApplyItem = "0:0", ToggleItem = "0:1", DeleteItem = "0:2"
 
     <Fact>
     Public Sub ClickingANameOpensItsEditPage()

@@ -26,7 +26,7 @@ Public Class ListTests
         ' A postback after the role was taken away changes nothing.
         Dim page = New Browser().Get()
         Query("DELETE FROM SecurityAdminRoles WHERE UserID = 'admin'")
-        Assert.Equal("/error/nonsecurityadmin.aspx", page.PostBack(Browser.RowControl(0, "RadMenu1"), "0:2").Location)
+        Assert.Equal("/error/nonsecurityadmin.aspx", page.PostBack(Browser.RowControl(0, "RadMenu1"), ActionTests.DeleteItem).Location)
         Assert.Equal({"Policy 1"}, PolicyOrder())
     End Sub
 
@@ -39,7 +39,7 @@ Public Class ListTests
         Assert.Equal({"Policy 1"}, page.Get().PolicyNames())
         ' The page posted back once the session has ended signs in first and changes nothing.
         Dim signedOut = New Browser(Nothing) With {.Html = page.Html}
-        Assert.Equal("/login.aspx?ReturnUrl=%2fadmin%2fuseraccountpolicies%2fDefault.aspx", signedOut.PostBack(Browser.RowControl(0, "RadMenu1"), "0:2").Location)
+        Assert.Equal("/login.aspx?ReturnUrl=%2fadmin%2fuseraccountpolicies%2fDefault.aspx", signedOut.PostBack(Browser.RowControl(0, "RadMenu1"), ActionTests.DeleteItem).Location)
         Assert.Equal({"Policy 1"}, PolicyOrder())
     End Sub
 End Class
